@@ -60,7 +60,7 @@ Public Class frmOptions
         Me.Close()
     End Sub
 
-    Private Sub chkSelectDeselectAll_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkSelectDeselectAll.CheckedChanged
+    Private Sub chkSelectDeselectAll_CheckStateChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkSelectDeselectAll.CheckStateChanged
         ' Ignores changes made before the form is created and the indeterminate state.
         If Me.Created And chkSelectDeselectAll.CheckState <> CheckState.Indeterminate Then
             ' True only while the loops below set every box.

@@ -57,32 +57,36 @@ Module StubServer
 
     Private Sub Serve(ByVal objClient As Object)
         Using tcpClient As TcpClient = objClient
-            Dim stmStream As NetworkStream = tcpClient.GetStream()
-            Dim strReader As New StreamReader(stmStream)
-            ' The request line of a proxy request holds the absolute URL: GET http://is.gd/api.php?longurl=... HTTP/1.1
-            Dim aryRequest() As String = (strReader.ReadLine() & "").Split(" "c)
-            Do While strReader.ReadLine() <> ""
-            Loop
+            Try
+                Dim stmStream As NetworkStream = tcpClient.GetStream()
+                Dim strReader As New StreamReader(stmStream)
+                ' The request line of a proxy request holds the absolute URL: GET http://is.gd/api.php?longurl=... HTTP/1.1
+                Dim aryRequest() As String = (strReader.ReadLine() & "").Split(" "c)
+                Do While strReader.ReadLine() <> ""
+                Loop
 
-            Dim uriRequest As Uri = Nothing
-            Dim strBody As String = Nothing
-            If aryRequest(0) = "GET" AndAlso aryRequest.Length > 1 AndAlso Uri.TryCreate(aryRequest(1), UriKind.Absolute, uriRequest) Then
-                strBody = Answer(uriRequest)
-            End If
+                Dim uriRequest As Uri = Nothing
+                Dim strBody As String = Nothing
+                If aryRequest(0) = "GET" AndAlso aryRequest.Length > 1 AndAlso Uri.TryCreate(aryRequest(1), UriKind.Absolute, uriRequest) Then
+                    strBody = Answer(uriRequest)
+                End If
 
-            Dim strHead As String = If(strBody Is Nothing, "HTTP/1.1 404 Not Found", "HTTP/1.1 200 OK")
-            Dim bytBody() As Byte = Text.Encoding.UTF8.GetBytes(If(strBody, "Not Found"))
-            Dim bytHead() As Byte = Text.Encoding.ASCII.GetBytes(strHead & vbCrLf & "Content-Type: text/plain; charset=utf-8" & vbCrLf &
-                "Content-Length: " & bytBody.Length & vbCrLf & "Connection: close" & vbCrLf & vbCrLf)
-            stmStream.Write(bytHead, 0, bytHead.Length)
-            stmStream.Write(bytBody, 0, bytBody.Length)
+                Dim strHead As String = If(strBody Is Nothing, "HTTP/1.1 404 Not Found", "HTTP/1.1 200 OK")
+                Dim bytBody() As Byte = Text.Encoding.UTF8.GetBytes(If(strBody, "Not Found"))
+                Dim bytHead() As Byte = Text.Encoding.ASCII.GetBytes(strHead & vbCrLf & "Content-Type: text/plain; charset=utf-8" & vbCrLf &
+                    "Content-Length: " & bytBody.Length & vbCrLf & "Connection: close" & vbCrLf & vbCrLf)
+                stmStream.Write(bytHead, 0, bytHead.Length)
+                stmStream.Write(bytBody, 0, bytBody.Length)
+            Catch ex As IOException
+                ' The client went away, as MURLS does when Stop aborts a request.
+            End Try
         End Using
     End Sub
 
     ''' <summary>
     ''' The body for a request to uriRequest, or Nothing where no API or file is there.
     ''' </summary>
-    Friend Function Answer(ByVal uriRequest As Uri) As String
+    Private Function Answer(ByVal uriRequest As Uri) As String
         Dim strRequest As String = uriRequest.Host & uriRequest.AbsolutePath
         If strRequest = "updates.example/murls/update.txt" Then
             Return strVersion & vbLf
