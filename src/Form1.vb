@@ -72,20 +72,24 @@ Public Class Form1
                         strReader = New StreamReader(WebRequest.Create(strAPIURL & strURLtoShorten).GetResponse.GetResponseStream)
                     End If
 
-                    ' intLineNumber is the number of lines skipped before the answer. For example,
-                    ' 3 for ikr.me means the fourth line is used, and 1 for safe.mn means the
-                    ' second.
-                    For J = 0 To intLineNumber - 1
-                        strReader.ReadLine()
-                    Next
+                    Using strReader
+                        ' intLineNumber is the number of lines skipped before the answer. For example,
+                        ' 3 for ikr.me means the fourth line is used, and 1 for safe.mn means the
+                        ' second.
+                        For J = 0 To intLineNumber - 1
+                            strReader.ReadLine()
+                        Next
 
-                    Return strURLPrefix & strReader.ReadLine()
+                        Return strURLPrefix & strReader.ReadLine()
+                    End Using
                 End If
 
                 Dim strResponse As String
                 'z.pe
                 If strShortenerURL = "z.pe" Then
-                    strResponse = (New StreamReader(WebRequest.Create(strAPIURL & strEncodedURL).GetResponse.GetResponseStream)).ReadLine
+                    Using objReader As New StreamReader(WebRequest.Create(strAPIURL & strEncodedURL).GetResponse.GetResponseStream)
+                        strResponse = objReader.ReadLine
+                    End Using
                     If Not strResponse.Substring(0, 5) = "error" Then
                         Return ("http://z.pe/" & strResponse.Substring(5))
                     Else
@@ -95,20 +99,21 @@ Public Class Form1
 
                 'arm.in
                 If strShortenerURL = "arm.in" Then
-                    Dim objReader As StreamReader = New StreamReader(WebRequest.Create(strAPIURL & strURLtoShorten).GetResponse.GetResponseStream)
-                    For I = 1 To 3
-                        If I <> 3 Then
-                            objReader.ReadLine()
-                        Else
-                            ' arm.in answers on its third line. The first 23 characters are
-                            ' dropped and the text is cut at the first "<". If there is no "<",
-                            ' Substring throws and the catch returns "Error".
-                            strResponse = objReader.ReadLine.Substring(23)
-                            strResponse = strResponse.Substring(0, strResponse.IndexOf("<"))
+                    Using objReader As StreamReader = New StreamReader(WebRequest.Create(strAPIURL & strURLtoShorten).GetResponse.GetResponseStream)
+                        For I = 1 To 3
+                            If I <> 3 Then
+                                objReader.ReadLine()
+                            Else
+                                ' arm.in answers on its third line. The first 23 characters are
+                                ' dropped and the text is cut at the first "<". If there is no "<",
+                                ' Substring throws and the catch returns "Error".
+                                strResponse = objReader.ReadLine.Substring(23)
+                                strResponse = strResponse.Substring(0, strResponse.IndexOf("<"))
 
-                            Return "http://" & strResponse
-                        End If
-                    Next
+                                Return "http://" & strResponse
+                            End If
+                        Next
+                    End Using
 
                 End If
 
@@ -659,8 +664,10 @@ Public Class Form1
         'Handmade array containing the currently installed build of MURLS
         Dim aryoldversion() As Integer = {2, 4, 1}
         Try
-            Dim objInstream As New StreamReader(WebRequest.Create("http://updates.example/murls/update.txt").GetResponse.GetResponseStream)
-            Dim strNewversion = objInstream.ReadLine
+            Dim strNewversion As String
+            Using objInstream As New StreamReader(WebRequest.Create("http://updates.example/murls/update.txt").GetResponse.GetResponseStream)
+                strNewversion = objInstream.ReadLine
+            End Using
             Dim aryNewVersion() As String = strNewversion.Split(".")
 
             'I for loop iteration variable, Y for msgbox result

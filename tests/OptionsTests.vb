@@ -1,3 +1,4 @@
+<Collection("MURLS")>
 Public Class OptionsTests
 
     Private Function OpenOptions() As CheckBox()

@@ -3,6 +3,20 @@ Imports System.Reflection
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 ''' <summary>
+''' The tests share one run of the program; the stand-ins they started end with them.
+''' </summary>
+<CollectionDefinition("MURLS")>
+Public Class ProgramRun
+    Implements ICollectionFixture(Of ProgramRun), IDisposable
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        For Each prcStandIn As Process In lstStandIns
+            prcStandIn.Kill()
+        Next
+    End Sub
+End Class
+
+''' <summary>
 ''' Starts MURLS as its start does, on a UI thread of its own, with http_proxy pointing at the
 ''' stand-in in stubs/, and runs the tests' steps on that thread, where the program's default
 ''' instances (My.Forms) live.
@@ -11,6 +25,7 @@ Friend Module Program
     ' A window of the UI thread's own that steps are sent through: the main form's handle may be
     ' made again while it opens.
     Private ctlUI As Control
+    Friend ReadOnly lstStandIns As New List(Of Process)
 
     Friend Sub StartProgram()
         If ctlUI IsNot Nothing Then Return
@@ -39,7 +54,7 @@ Friend Module Program
         lsnFree.Stop()
         Dim strStandIn As String = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "StubServer.exe")
         Dim prcStandIn As Process = Process.Start(New ProcessStartInfo(Process.GetCurrentProcess().MainModule.FileName, """" & strStandIn & """ " & intPort & " " & strVersion) With {.UseShellExecute = False})
-        AddHandler AppDomain.CurrentDomain.ProcessExit, Sub() prcStandIn.Kill()
+        lstStandIns.Add(prcStandIn)
         WaitFor(Function()
                     Try
                         Using New Sockets.TcpClient("127.0.0.1", intPort)
@@ -92,8 +107,10 @@ Friend Module Program
         If frmBox Is Nothing Then Return Nothing
         Dim strText As String = frmBox.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(frmBox)
         Dim aryButtons() As Button = frmBox.GetType().GetField("buttons", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(frmBox)
-        Dim btnAnswer As Button = If(aryButtons.FirstOrDefault(Function(b) b IsNot Nothing AndAlso b.DialogResult = DialogResult.No), aryButtons(0))
+        Dim btnAnswer As Button = If(aryButtons.FirstOrDefault(Function(b) b IsNot Nothing AndAlso b.Text.Replace("&", "") = "No"), aryButtons(0))
         frmBox.Invoke(New Action(AddressOf btnAnswer.PerformClick))
+        ' Until the box has closed, the forms it disabled ignore clicks.
+        WaitFor(Function() OpenForms().All(Function(f) f IsNot frmBox And f.Enabled))
         Return frmBox.Text & ": " & strText
     End Function
 

@@ -1,3 +1,4 @@
+<Collection("MURLS")>
 Public Class StartTests
 
     <Fact>
