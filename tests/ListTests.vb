@@ -61,27 +61,20 @@ Public Class ListTests
 
     <Fact>
     Public Sub AddURL_ListsBadAnswersAsErrors_AndSortsByLength()
-        Dim lstURLs As ListBox = Fill()
-        Dim aryAnswers(,) As String = {{"http://is.gd/abcd", "is.gd"}, {"http://j.mp/x", "j.mp"}, {"https://ur.ly/1", "ur.ly"},
-                                       {"http://safe.mn/<b>", "safe.mn"}, {"", "xr.com"}, {"http://ur.ly/1", "ur.ly"}, {"http://to.ly/ab", "to.ly"}}
-        OnUI(Sub()
-                 For I = 0 To aryAnswers.GetLength(0) - 1
-                     AddURL(aryAnswers(I, 0), aryAnswers(I, 1))
-                 Next
-             End Sub)
-        Assert.Equal({"ur.ly: Error", "http://j.mp/x", "xr.com: Error", "safe.mn: Error", "http://ur.ly/1", "http://to.ly/ab", "http://is.gd/abcd"},
-                     lstURLs.Items.Cast(Of String))
+        Dim fnAddAnswers As Func(Of String()) = Function() OnUI(Function()
+                                                                   Dim lstURLs As ListBox = Fill()
+                                                                   For Each aryAnswer() As String In {({"http://is.gd/abcd", "is.gd"}), ({"http://j.mp/x", "j.mp"}), ({"https://ur.ly/1", "ur.ly"}),
+                                                                                                      ({"http://safe.mn/<b>", "safe.mn"}), ({"", "xr.com"}), ({"http://ur.ly/1", "ur.ly"}), ({"http://to.ly/ab", "to.ly"})}
+                                                                       AddURL(aryAnswer(0), aryAnswer(1))
+                                                                   Next
+                                                                   Return lstURLs.Items.Cast(Of String).ToArray()
+                                                               End Function)
+        ' Sorted by length, ties in arrival order.
+        Assert.Equal({"ur.ly: Error", "http://j.mp/x", "xr.com: Error", "safe.mn: Error", "http://ur.ly/1", "http://to.ly/ab", "http://is.gd/abcd"}, fnAddAnswers())
 
         OnUI(Sub() Settings.blnSortByLength = False)
         Try
-            Fill()
-            OnUI(Sub()
-                     For I = 0 To aryAnswers.GetLength(0) - 1
-                         AddURL(aryAnswers(I, 0), aryAnswers(I, 1))
-                     Next
-                 End Sub)
-            Assert.Equal({"http://is.gd/abcd", "http://j.mp/x", "ur.ly: Error", "safe.mn: Error", "xr.com: Error", "http://ur.ly/1", "http://to.ly/ab"},
-                         lstURLs.Items.Cast(Of String))
+            Assert.Equal({"http://is.gd/abcd", "http://j.mp/x", "ur.ly: Error", "safe.mn: Error", "xr.com: Error", "http://ur.ly/1", "http://to.ly/ab"}, fnAddAnswers())
         Finally
             OnUI(Sub() Settings.blnSortByLength = True)
         End Try
