@@ -121,6 +121,9 @@ Public Class Form1
                 ' Reached only when blnNeedsSpecificShorten is set for a host that neither branch
                 ' above handles.
                 Return "Error"
+            Catch ex As WebException When ex.Message = "Thread was being aborted."
+                ' Mono hands Stop's abort on as a WebException and drops it, so the worker is aborted again.
+                Thread.CurrentThread.Abort()
             Catch ex As Exception When ex.Message <> "Thread was being aborted."
                 Return "Error"
             End Try

@@ -48,10 +48,32 @@ Public Class ShortenTests
                  End Sub)
             Assert.True(WaitFor(Function() OnUI(Function() Main.lblStatus.Text = "Retrieving URL from ad.ag")))
             Assert.Equal("Stop", OnUI(Function() Main.btnShortenURL.Text))
+            ' Stop once the request waits for its answer.
+            Assert.True(WaitFor(Function() lsnSilent.Pending()))
             OnUI(Sub() Main.btnShortenURL.PerformClick())
             Thread.Sleep(1000)
             Assert.Equal({"Stopped", "Shorten URL"}, OnUI(Function() New String() {Main.lblStatus.Text, Main.btnShortenURL.Text}))
+            Assert.Empty(OnUI(Function() Main.lstShortenedURLs.Items))
             Assert.False(OnUI(Function() Main.pgsProgressBar.Visible))
+
+            ' Only the abort may leave ShortenURL, as it ends the worker quietly; any other exception
+            ' ends the program. Under Mono the test host outlives that and raises no
+            ' UnhandledException, so a thread of the test's own catches what leaves.
+            lsnSilent.AcceptTcpClient()
+            Dim shrFirst As Form1.URLShortener = OnUI(Function() Main.URLShorteners(0))
+            Dim excLeaving As Exception = Nothing
+            Dim thrdWorker As New Thread(Sub()
+                                             Try
+                                                 shrFirst.ShortenURL("http://example.com/")
+                                             Catch ex As Exception
+                                                 excLeaving = ex
+                                             End Try
+                                         End Sub)
+            thrdWorker.Start()
+            Assert.True(WaitFor(Function() lsnSilent.Pending()))
+            thrdWorker.Abort()
+            thrdWorker.Join()
+            Assert.IsType(Of ThreadAbortException)(excLeaving)
         Finally
             WebRequest.DefaultWebProxy = prxOld
             lsnSilent.Stop()
