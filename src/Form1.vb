@@ -681,7 +681,12 @@ Public Class Form1
                     Y = MsgBox("A new version of MURLS is available, would you like to visit the download page now?", MsgBoxStyle.YesNo, "Update Available")
                     ' 6 is the value of MsgBoxResult.Yes.
                     If Y = 6 Then
-                        System.Diagnostics.Process.Start("http://updates.example/murls/downloads")
+                        ' Mono hands no URL to the desktop's opener; on Linux that is xdg-open.
+                        If Environment.OSVersion.Platform = PlatformID.Unix Then
+                            System.Diagnostics.Process.Start("xdg-open", "http://updates.example/murls/downloads")
+                        Else
+                            System.Diagnostics.Process.Start("http://updates.example/murls/downloads")
+                        End If
                     End If
                     Exit Sub
                 ElseIf Val(aryNewVersion(I)) < aryoldversion(I) Then

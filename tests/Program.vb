@@ -99,15 +99,15 @@ Friend Module Program
     End Function
 
     ''' <summary>
-    ''' Waits up to intMilliseconds for a message box, presses its No or else its first button, and
-    ''' returns "caption: text", or Nothing when none opened.
+    ''' Waits up to intMilliseconds for a message box, presses its strButton (No unless given) or
+    ''' else its first button, and returns "caption: text", or Nothing when none opened.
     ''' </summary>
-    Friend Function AnswerMessageBox(Optional ByVal intMilliseconds As Integer = 10000) As String
+    Friend Function AnswerMessageBox(Optional ByVal intMilliseconds As Integer = 10000, Optional ByVal strButton As String = "No") As String
         Dim frmBox As Form = WaitFor(Function() OpenForms().FirstOrDefault(Function(f) f.GetType().Name = "MessageBoxForm" AndAlso f.IsHandleCreated), intMilliseconds)
         If frmBox Is Nothing Then Return Nothing
         Dim strText As String = frmBox.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(frmBox)
         Dim aryButtons() As Button = frmBox.GetType().GetField("buttons", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(frmBox)
-        Dim btnAnswer As Button = If(aryButtons.FirstOrDefault(Function(b) b IsNot Nothing AndAlso b.Text.Replace("&", "") = "No"), aryButtons(0))
+        Dim btnAnswer As Button = If(aryButtons.FirstOrDefault(Function(b) b IsNot Nothing AndAlso b.Text.Replace("&", "") = strButton), aryButtons(0))
         frmBox.Invoke(New Action(AddressOf btnAnswer.PerformClick))
         ' Until the box has closed, the forms it disabled ignore clicks.
         WaitFor(Function() OpenForms().All(Function(f) f IsNot frmBox And f.Enabled))

@@ -81,17 +81,27 @@ Public Class ShortenTests
     End Sub
 
     <Fact>
-    Public Sub CheckForUpdates_OffersANewerVersion_Only()
+    Public Sub CheckForUpdates_OffersANewerVersion_Only_AndYesOpensTheDownloadPage()
         OnUI(Sub() Main.mnuCheckForUpdates.PerformClick())
         Assert.Equal("No Updates Found: There are no updates available.", AnswerMessageBox())
 
+        ' A recording xdg-open, first on the PATH, stands in for the desktop's opener.
+        Dim strBin As String = IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath(), IO.Path.GetRandomFileName())).FullName
+        Dim strOpened As String = IO.Path.Combine(strBin, "opened")
+        IO.File.WriteAllText(IO.Path.Combine(strBin, "xdg-open"), "#!/bin/sh" & vbLf & "echo ""$@"" > ""$0.tmp"" && mv ""$0.tmp"" """ & strOpened & """" & vbLf)
+        Process.Start("chmod", "+x " & strBin & "/xdg-open").WaitForExit()
+        Dim strPath As String = Environment.GetEnvironmentVariable("PATH")
+        Environment.SetEnvironmentVariable("PATH", strBin & IO.Path.PathSeparator & strPath)
         Dim prxOld As IWebProxy = WebRequest.DefaultWebProxy
         WebRequest.DefaultWebProxy = New WebProxy("127.0.0.1", StartStandIn("2.5.0"))
         Try
             OnUI(Sub() Main.mnuCheckForUpdates.PerformClick())
-            Assert.Equal("Update Available: A new version of MURLS is available, would you like to visit the download page now?", AnswerMessageBox())
+            Assert.Equal("Update Available: A new version of MURLS is available, would you like to visit the download page now?", AnswerMessageBox(strButton:="Yes"))
+            Assert.Null(AnswerMessageBox(2000))
+            Assert.Equal("http://updates.example/murls/downloads", WaitFor(Function() If(IO.File.Exists(strOpened), IO.File.ReadAllText(strOpened).Trim(), Nothing)))
         Finally
             WebRequest.DefaultWebProxy = prxOld
+            Environment.SetEnvironmentVariable("PATH", strPath)
         End Try
     End Sub
 End Class
