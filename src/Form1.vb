@@ -62,17 +62,17 @@ Public Class Form1
             Try
                 'Check an API was used
                 If Not blnNeedsSpecificShorten Then
-                    Dim strReader As StreamReader
+                    Dim objRequest As WebRequest
 
                     If blnEncodeURL Then
                         ' With blnEncodeURL False, as for vl.am, the long URL is appended raw as a
                         ' path.
-                        strReader = New StreamReader(WebRequest.Create(strAPIURL & strEncodedURL).GetResponse.GetResponseStream)
+                        objRequest = WebRequest.Create(strAPIURL & strEncodedURL)
                     Else
-                        strReader = New StreamReader(WebRequest.Create(strAPIURL & strURLtoShorten).GetResponse.GetResponseStream)
+                        objRequest = WebRequest.Create(strAPIURL & strURLtoShorten)
                     End If
 
-                    Using strReader
+                    Using objResponse As WebResponse = objRequest.GetResponse, strReader As New StreamReader(objResponse.GetResponseStream)
                         ' intLineNumber is the number of lines skipped before the answer. For example,
                         ' 3 for ikr.me means the fourth line is used, and 1 for safe.mn means the
                         ' second.
@@ -87,7 +87,7 @@ Public Class Form1
                 Dim strResponse As String
                 'z.pe
                 If strShortenerURL = "z.pe" Then
-                    Using objReader As New StreamReader(WebRequest.Create(strAPIURL & strEncodedURL).GetResponse.GetResponseStream)
+                    Using objResponse As WebResponse = WebRequest.Create(strAPIURL & strEncodedURL).GetResponse, objReader As New StreamReader(objResponse.GetResponseStream)
                         strResponse = objReader.ReadLine
                     End Using
                     If Not strResponse.Substring(0, 5) = "error" Then
@@ -99,7 +99,7 @@ Public Class Form1
 
                 'arm.in
                 If strShortenerURL = "arm.in" Then
-                    Using objReader As StreamReader = New StreamReader(WebRequest.Create(strAPIURL & strURLtoShorten).GetResponse.GetResponseStream)
+                    Using objResponse As WebResponse = WebRequest.Create(strAPIURL & strURLtoShorten).GetResponse, objReader As New StreamReader(objResponse.GetResponseStream)
                         For I = 1 To 3
                             If I <> 3 Then
                                 objReader.ReadLine()
@@ -668,7 +668,7 @@ Public Class Form1
         Dim aryoldversion() As Integer = {2, 4, 1}
         Try
             Dim strNewversion As String
-            Using objInstream As New StreamReader(WebRequest.Create("http://updates.example/murls/update.txt").GetResponse.GetResponseStream)
+            Using objResponse As WebResponse = WebRequest.Create("http://updates.example/murls/update.txt").GetResponse, objInstream As New StreamReader(objResponse.GetResponseStream)
                 strNewversion = objInstream.ReadLine
             End Using
             Dim aryNewVersion() As String = strNewversion.Split(".")
