@@ -373,16 +373,16 @@ Public Class Form1
     ''' <param name="strURL">The URL you wish to add</param>
     ''' <param name="strWebsite">The URL Shortener the URL came from</param>
     Private Sub AddURL(ByVal strURL As String, ByVal strWebsite As String)
-        Dim strError As String
+        Dim strEntry As String
 
         If Len(strURL) <> 0 Then
             If strURL.StartsWith("http://") And Not strURL.Contains("<") Then
-                strError = strURL
+                strEntry = strURL
             Else
-                strError = strWebsite & ": Error"
+                strEntry = strWebsite & ": Error"
             End If
         Else
-            strError = strWebsite & ": Error"
+            strEntry = strWebsite & ": Error"
         End If
 
         ' The list stays sorted by ascending length. Ties keep arrival order, because the new item
@@ -391,20 +391,20 @@ Public Class Form1
         ' inserted at index 2.
         If My.Settings.blnSortByLength Then
             If lstShortenedURLs.Items.Count = 0 Then
-                lstShortenedURLs.Items.Add(strError)
-            ElseIf strError.Length >= lstShortenedURLs.Items(lstShortenedURLs.Items.Count - 1).ToString.Length Then
-                lstShortenedURLs.Items.Insert(lstShortenedURLs.Items.Count, strError)
+                lstShortenedURLs.Items.Add(strEntry)
+            ElseIf strEntry.Length >= lstShortenedURLs.Items(lstShortenedURLs.Items.Count - 1).ToString.Length Then
+                lstShortenedURLs.Items.Insert(lstShortenedURLs.Items.Count, strEntry)
             Else
                 ' The new item is shorter than the last entry, so this loop always finds a place.
                 For I = 0 To lstShortenedURLs.Items.Count - 1
-                    If strError.Length < lstShortenedURLs.Items(I).ToString.Length Then
-                        lstShortenedURLs.Items.Insert(I, strError)
+                    If strEntry.Length < lstShortenedURLs.Items(I).ToString.Length Then
+                        lstShortenedURLs.Items.Insert(I, strEntry)
                         Exit For
                     End If
                 Next
             End If
         Else
-            lstShortenedURLs.Items.Add(strError)
+            lstShortenedURLs.Items.Add(strEntry)
         End If
 
         lstShortenedURLs.Refresh()
