@@ -674,13 +674,12 @@ Public Class Form1
             Dim aryNewVersion() As String = strNewversion.Split(".")
 
             'I for loop iteration variable, Y for msgbox result
-            Dim I As Integer, Y As SByte
+            Dim I As Integer, Y As MsgBoxResult
             For I = 0 To aryNewVersion.Length - 1
 
                 If Val(aryNewVersion(I)) > aryoldversion(I) Then
                     Y = MsgBox("A new version of MURLS is available, would you like to visit the download page now?", MsgBoxStyle.YesNo, "Update Available")
-                    ' 6 is the value of MsgBoxResult.Yes.
-                    If Y = 6 Then
+                    If Y = MsgBoxResult.Yes Then
                         ' Mono hands no URL to the desktop's opener; on Linux that is xdg-open.
                         If Environment.OSVersion.Platform = PlatformID.Unix Then
                             System.Diagnostics.Process.Start("xdg-open", "http://updates.example/murls/downloads")
